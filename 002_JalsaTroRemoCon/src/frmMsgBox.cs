@@ -21,7 +21,7 @@ namespace JalsaTro.RemoCon
 
         public void SetMessage(string strMsg)
         {
-            if (this.txtMsg.InvokeRequired)
+            if (this.InvokeRequired)
             {
                 showMessageDelegate d = showMessage;
                 this.Invoke(d, new object[] { strMsg });

@@ -9,9 +9,9 @@ Imports System.IO
 ''' </summary>
 Public Class frmScreens
     ''' <summary>アイコンのサイズ</summary>
-    Public IconSize As Size
+    Public IconSize As New Size(200, 160)
 
-    Private m_dicScreen As Dictionary(Of String, ctlScreenPanel)
+    Private m_dicScreen As New Dictionary(Of String, ctlScreenPanel)
 
     Private Delegate Sub addPictureDelegate(ByVal strName As String)
 
