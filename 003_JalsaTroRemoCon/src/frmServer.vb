@@ -5,7 +5,10 @@ Option Strict On
 ''' メイン画面。クライアントを 1 行ずつ一覧表示し、タイマーで報告と画面一覧に追従する。
 ''' </summary>
 Public Class frmServer
-    ''' <summary>カラムヘッダーのクリックでソートする。最終報告の列は日付として比べる</summary>
+    ''' <summary>
+    ''' カラムヘッダーのクリックでソートする。最終報告の列は日付として比べる。
+    ''' 最初のクリックが昇順になるよう、列は -1 (未選択) から始める
+    ''' </summary>
     Private m_comparer As New ListViewItemComparer(-1, SortOrder.Ascending, ListViewItemComparer.ComparerMode.String) With {
         .ColumnModes = {ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.String,
                         ListViewItemComparer.ComparerMode.String, ListViewItemComparer.ComparerMode.String,
