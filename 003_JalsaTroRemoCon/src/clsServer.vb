@@ -29,7 +29,13 @@ Public Class clsServer
 
         m_listener.Prefixes.Add("http://+:" & Config.ServerPort & "/" & Config.ServerApiURI & "/")
         m_listener.Start()
+        writeLog(LogWrite.LOG_TYPE_ENUM.INFO, "開始 ポート " & Config.ServerPort & " URI " & Config.ServerApiURI)
         m_listener.BeginGetContext(AddressOf receive, Nothing)
+    End Sub
+
+    ''' <summary>LogEnable のとき、LogLevel 以上のレベルの行だけをログファイルに書く</summary>
+    Private Sub writeLog(ByVal level As LogWrite.LOG_TYPE_ENUM, ByVal text As String)
+        If Config.LogEnable AndAlso level <= Config.LogLevel Then LogWrite.WriteLine(Config.DebugFileFullPath, level, text)
     End Sub
 
     Private Sub receive(ByVal ar As IAsyncResult)
@@ -39,6 +45,7 @@ Public Class clsServer
             ctx.Response.StatusCode = report(ctx.Request)
         Catch ex As Exception
             ' 不正な要求でもサーバは止めない
+            writeLog(LogWrite.LOG_TYPE_ENUM.WARN, "受信エラー " & ctx.Request.RemoteEndPoint.ToString() & " " & ex.Message)
             ctx.Response.StatusCode = 400
         End Try
         ctx.Response.Close()
@@ -47,14 +54,21 @@ Public Class clsServer
     ''' <summary>クライアントからの報告を記録し、HTTP のステータスコードを返す</summary>
     Private Function report(ByVal req As HttpListenerRequest) As Integer
         Dim strName As String = req.QueryString("name")
-        If String.IsNullOrEmpty(strName) Then Return 400
+        If String.IsNullOrEmpty(strName) Then
+            writeLog(LogWrite.LOG_TYPE_ENUM.WARN, "400 名前のない報告 " & req.RemoteEndPoint.Address.ToString())
+            Return 400
+        End If
 
         SyncLock P_dicClient
             ' 一覧にないクライアントは ClientAutoAdd のときだけ追加する
-            If Not P_dicClient.ContainsKey(strName) AndAlso Not Config.ClientAutoAdd Then Return 403
+            If Not P_dicClient.ContainsKey(strName) AndAlso Not Config.ClientAutoAdd Then
+                writeLog(LogWrite.LOG_TYPE_ENUM.WARN, "403 一覧にないクライアント " & strName & " " & req.RemoteEndPoint.Address.ToString())
+                Return 403
+            End If
             Dim client As New ClientInformation(strName, Now, req.QueryString("lock") = "1", req.QueryString("scr") = "1", True)
             client.IpAddress = req.RemoteEndPoint.Address.ToString()
             P_dicClient(strName) = client
+            writeLog(LogWrite.LOG_TYPE_ENUM.DEBUG, "報告 " & strName & " " & client.IpAddress & " lock=" & client.IsLocked & " scr=" & client.IsScreenSavRun)
         End SyncLock
 
         ' 画面キャプチャーは frmScreens が読むファイルに保存する

@@ -1,3 +1,4 @@
+Imports JalsaTro.BaseUtil
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Net
@@ -82,6 +83,25 @@ Public Class ServerTests
         G_oServer.Config.ClientAutoAdd = True
         Assert.Equal(200, post("name=PC09&lock=0&scr=0"))
         Assert.True(G_oServer.P_dicClient("PC09").IsActive)
+    End Sub
+
+    <Fact>
+    Public Sub LogHoldsOnlyTheChosenLevelsAndOnlyWhenEnabled()
+        Dim strLog As String = G_oServer.Config.DebugFileFullPath
+        G_oServer.Config.ClientAutoAdd = False
+        G_oServer.Config.LogLevel = LogWrite.LOG_TYPE_ENUM.WARN
+        Assert.Equal(403, post("name=PC08&lock=0&scr=0"))
+        Assert.False(Directory.Exists(Path.GetDirectoryName(strLog)))
+
+        G_oServer.Config.LogEnable = True
+        Assert.Equal(403, post("name=PC08&lock=0&scr=0"))
+        Assert.Equal(200, post("name=PC01&lock=0&scr=0"))
+        G_oServer.Config.LogEnable = False
+        G_oServer.Config.ClientAutoAdd = True
+        Dim strLines As String() = IO.File.ReadAllLines(strLog)
+        Directory.Delete(Path.GetDirectoryName(strLog), True)
+        Assert.Equal("WARN", strLines.Single().Split(vbTab(0))(1))
+        Assert.Contains("PC08", strLines.Single())
     End Sub
 
     <Fact>
