@@ -124,9 +124,9 @@ Public Class ctlScreenPanel
             m_frmScreenView = New frmScreenView
         End If
 
-        ' The view gets the image held at click time. Later ScreenImage updates reach the open
-        ' view only on the next click.
-        m_frmScreenView.ShowView(ClientName, ScreenImage)
+        ' The view gets a copy of the image held at click time. Later ScreenImage updates reach the
+        ' open view only on the next click.
+        m_frmScreenView.ShowView(ClientName, CType(ScreenImage.Clone, Image))
 
     End Sub
 

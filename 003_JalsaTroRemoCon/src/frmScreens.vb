@@ -22,10 +22,12 @@ Public Class frmScreens
         Dim bolIsNew As Boolean
 
         'ディクショナリーに含まれていない場合は新規
-        If Not m_dicScreen.ContainsKey(strName) Then
-            m_dicScreen.Add(strName, New ctlScreenPanel)
-            bolIsNew = True
-        End If
+        SyncLock m_dicScreen
+            If Not m_dicScreen.ContainsKey(strName) Then
+                m_dicScreen.Add(strName, New ctlScreenPanel)
+                bolIsNew = True
+            End If
+        End SyncLock
 
         Dim imgscr As Image
         Dim strCap As String = basStartup.G_oServer.Config.ScreenCaptureFullPath & strName & ".jpg"
@@ -35,17 +37,23 @@ Public Class frmScreens
         Try
             '画像ロック完全対処版
             Using fs As New FileStream(basStartup.G_oServer.Config.ScreenCaptureFullPath & strName & ".jpg", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                imgscr = CType(Drawing.Image.FromStream(fs).Clone, Image)
+                Using imgSrc As Image = Drawing.Image.FromStream(fs)
+                    imgscr = CType(imgSrc.Clone, Image)
+                End Using
             End Using
         Catch ex As Exception
 
             imgscr = New Bitmap(50, 50)
-            Dim g As Graphics = Graphics.FromImage(imgscr)
-            g.FillRectangle(Brushes.Black, 0, 0, 50, 50)
+            Using g As Graphics = Graphics.FromImage(imgscr)
+                g.FillRectangle(Brushes.Black, 0, 0, 50, 50)
+            End Using
         End Try
 
+        Dim imgOld As Image = m_dicScreen(strName).ScreenImage
         m_dicScreen(strName).ClientName = strName
         m_dicScreen(strName).ScreenImage = imgscr
+        ' The previous capture is released once the new one is shown; the view holds its own copy.
+        If imgOld IsNot Nothing Then imgOld.Dispose()
 
         ' G_oServer.P_dicClient must already hold strName, or this throws KeyNotFoundException.
         m_dicScreen(strName).IsActive = G_oServer.P_dicClient(strName).IsActive
@@ -96,17 +104,19 @@ Public Class frmScreens
     Public Sub IconRedraw()
         Dim pntWork As New Point
 
-        For Each strName As String In m_dicScreen.Keys
-            ' Location is assigned only when it differs, so unchanged tiles are not moved.
-            If m_dicScreen(strName).Location <> pntWork Then m_dicScreen(strName).Location = pntWork
+        SyncLock m_dicScreen
+            For Each strName As String In m_dicScreen.Keys
+                ' Location is assigned only when it differs, so unchanged tiles are not moved.
+                If m_dicScreen(strName).Location <> pntWork Then m_dicScreen(strName).Location = pntWork
 
-            ' There is a 3px gap and wrapping uses the form width. With width 200 and form 673, x
-            ' goes 0, 203, 406, then 609 > 473, so the row wraps after three tiles.
-            pntWork.X += IconSize.Width + 3
-            If pntWork.X > Me.Width - IconSize.Width Then
-                pntWork.X = 0
-                pntWork.Y += IconSize.Height + 3
-            End If
-        Next
+                ' There is a 3px gap and wrapping uses the form width. With width 200 and form 673, x
+                ' goes 0, 203, 406, then 609 > 473, so the row wraps after three tiles.
+                pntWork.X += IconSize.Width + 3
+                If pntWork.X > Me.Width - IconSize.Width Then
+                    pntWork.X = 0
+                    pntWork.Y += IconSize.Height + 3
+                End If
+            Next
+        End SyncLock
     End Sub
 End Class

@@ -68,6 +68,10 @@ Public Class ServerTests
         G_frmServer.RefreshClients()
         Assert.Equal({"PC01", "127.0.0.1", "True", "True", "False"}, row("PC01").SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(5).Select(Function(s) s.Text))
         Assert.Equal(New Size(64, 48), tile("PC01").ScreenImage.Size)
+        ' The next refresh releases the capture it replaces.
+        Dim imgOld As Image = tile("PC01").ScreenImage
+        G_frmServer.RefreshClients()
+        Assert.Throws(Of ArgumentException)(Function() imgOld.Size)
         Assert.Equal("アクティブ", tile("PC01").lblActive.Text)
         ' No capture: a black placeholder.
         Assert.Equal(Color.Black.ToArgb(), CType(tile("PC02").ScreenImage, Bitmap).GetPixel(25, 25).ToArgb())
