@@ -10,11 +10,11 @@ Public Class WMI
         '不指定WMI Scope
         If (strScopePath = "") Then : strScopePath = PC_WMI_SCOPE_PATH : End If
         ' The path is built as "\\" plus host plus scope, e.g. "\\.\root\cimv2".
-        Dim objScope As New ManagementObjectSearcher("\\" & strHost & strScopePath, strQuery)
+        Dim objSearcher As New ManagementObjectSearcher("\\" & strHost & strScopePath, strQuery)
         ' The login is applied only when both user and password are non-empty; otherwise the query
         ' runs as the calling identity.
-        If (Not (strLoginUser = "") And Not (strLoginPWD = "")) Then : objScope.Scope.Options.Username = strLoginUser : objScope.Scope.Options.Password = strLoginPWD : End If
-        Return objScope.Get()
+        If (Not (strLoginUser = "") And Not (strLoginPWD = "")) Then : objSearcher.Scope.Options.Username = strLoginUser : objSearcher.Scope.Options.Password = strLoginPWD : End If
+        Return objSearcher.Get()
     End Function
     Public Class ProcessInfo
         Private Const MC_BASE_SQL As String = "SELECT * FROM Win32_Process" '程序表查詢

@@ -4,7 +4,7 @@ Option Strict On
 ''' <summary>ファイル名・パスの操作</summary>
 Public Class File
     ''' <summary>末尾にディレクトリの区切り文字を一つだけ付けたパスを返す</summary>
-    Public Shared Function GetDirectoryWithSeparatpr(ByVal path As String) As String
+    Public Shared Function GetDirectoryWithSeparator(ByVal path As String) As String
         Return path.TrimEnd(IO.Path.DirectorySeparatorChar, IO.Path.AltDirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
     End Function
 

@@ -13,7 +13,7 @@ Public Class XmlText
     End Sub
 
     ''' <summary>XML ファイルから type のオブジェクトを読み込む</summary>
-    Public Shared Function ReadXmlFie(ByVal type As Type, ByVal path As String) As Object
+    Public Shared Function ReadXmlFile(ByVal type As Type, ByVal path As String) As Object
         Using sr As New IO.StreamReader(path)
             Return New XmlSerializer(type).Deserialize(sr)
         End Using

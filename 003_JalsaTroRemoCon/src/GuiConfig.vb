@@ -9,9 +9,9 @@ Public Class GuiConfig
     ''' <summary>設定を保存するファイルのフルパス</summary>
     Public Shared ReadOnly Property ConfigFileFullpath() As String
         Get
-            ' The file sits in the application directory; GetDirectoryWithSeparatpr supplies the
+            ' The file sits in the application directory; GetDirectoryWithSeparator supplies the
             ' path before the file name is appended.
-            Return File.GetDirectoryWithSeparatpr(My.Application.Info.DirectoryPath) & ConfigFile
+            Return File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath) & ConfigFile
         End Get
     End Property
 
@@ -33,7 +33,7 @@ Public Class GuiConfig
         ' values from disk.
         If My.Computer.FileSystem.FileExists(ConfigFileFullpath) Then
             ' DirectCast throws if the deserialized object is not a GuiConfig.
-            oConf = DirectCast(XmlText.ReadXmlFie(GetType(GuiConfig), ConfigFileFullpath), GuiConfig)
+            oConf = DirectCast(XmlText.ReadXmlFile(GetType(GuiConfig), ConfigFileFullpath), GuiConfig)
         Else
             oConf.SaveConfig()
         End If

@@ -22,17 +22,17 @@ Public Class ServerConfig
 
 	Public ReadOnly Property ScreenCaptureFullPath() As String
 		Get
-			Dim dir As String = File.GetDirectoryWithSeparatpr(My.Application.Info.DirectoryPath)
+			Dim dir As String = File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath)
 			dir += (ScreenCaptureDir)
 			' The separator goes after the folder name so callers can append a file name directly.
-			dir = File.GetDirectoryWithSeparatpr(dir)
+			dir = File.GetDirectoryWithSeparator(dir)
 			Return dir
 		End Get
 	End Property
 
 	Public ReadOnly Property ClientListFileFullPath() As String
 		Get
-			Dim dir As String = File.GetDirectoryWithSeparatpr(My.Application.Info.DirectoryPath)
+			Dim dir As String = File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath)
 			' ClientListFile is taken relative to the application folder and gets no trailing
 			' separator.
 			dir += (ClientListFile)
@@ -47,7 +47,7 @@ Public Class ServerConfig
     Public ReadOnly Property DebugFileFullPath() As String
         Get
             Dim temp As New System.Text.StringBuilder()
-            temp.Append(File.GetDirectoryWithSeparatpr(My.Application.Info.DirectoryPath))
+            temp.Append(File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath))
             temp.Append("LOG")
             temp.Append(System.IO.Path.DirectorySeparatorChar)
             temp.Append(DebugLogFileName)
@@ -61,7 +61,7 @@ Public Class ServerConfig
 	Public Shared ReadOnly Property ConfigFileFullPath() As String
 		Get
 			Dim temp As New System.Text.StringBuilder()
-			temp.Append(File.GetDirectoryWithSeparatpr(My.Application.Info.DirectoryPath))
+			temp.Append(File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath))
 			temp.Append(ConfigFileName)
 			Return temp.ToString()
 		End Get
@@ -74,7 +74,7 @@ Public Class ServerConfig
 	Public Shared Function ReadConfig() As ServerConfig
 		Dim config As ServerConfig
 		Try
-			config = CType(XmlText.ReadXmlFie(GetType(ServerConfig), ConfigFileFullPath), ServerConfig)
+			config = CType(XmlText.ReadXmlFile(GetType(ServerConfig), ConfigFileFullPath), ServerConfig)
 		Catch ex As Exception
 			config = New ServerConfig()
 		End Try

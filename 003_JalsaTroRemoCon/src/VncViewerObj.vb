@@ -22,7 +22,7 @@ Public Class VncViewerObj
 		' so none is started.
 		If VncViewerObj.IsPortClosed(config.VncViewerPort) Then
             Dim dir As String = My.Application.Info.DirectoryPath
-            dir = File.GetDirectoryWithSeparatpr(dir)
+            dir = File.GetDirectoryWithSeparator(dir)
             dir += config.VncViewerProgram
             Dim option1 As String = ""
             option1 += "/listen " & config.VncViewerPort

@@ -13,8 +13,8 @@ Module basStartup
 
         ' Only an exact "/s" command line opens the editor.
         If Command() Like "/s" Then
-            Dim objISS As New frmServerConfig
-            Call objISS.ShowEditor()
+            Dim frmEditor As New frmServerConfig
+            Call frmEditor.ShowEditor()
         Else
             G_oServer = New clsServer
             G_frmScreens = New frmScreens

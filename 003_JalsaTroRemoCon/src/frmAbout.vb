@@ -19,7 +19,7 @@ Public Class frmAbout
         Me.Close()
     End Sub
 
-    Private Sub lblHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblHomepage.LinkClicked
+    Private Sub lblHomepage_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblHomepage.LinkClicked
         ' The label's own text is the link target, so editing it in the designer also changes the
         ' page opened.
         System.Diagnostics.Process.Start(lblHomepage.Text)

@@ -18,7 +18,7 @@ Public Class frmScreens
     ''' <summary>
     ''' クライアント画面を更新する
     ''' </summary>
-    Public Sub RefershScreen(ByVal strName As String)
+    Public Sub RefreshScreen(ByVal strName As String)
         Dim bolIsNew As Boolean
 
         'ディクショナリーに含まれていない場合は新規

@@ -31,7 +31,7 @@ Public Class frmServer
                         item.SubItems(i).Text = row(i)
                     Next
                 End If
-                G_frmScreens.RefershScreen(client.Name)
+                G_frmScreens.RefreshScreen(client.Name)
             Next
         End SyncLock
     End Sub
