@@ -77,8 +77,7 @@ Public Class WMI
         End Function
         Public Shared Function GetAllProcess(ByVal strHost As String, ByVal strLoginUser As String, ByVal strLoginPWD As String) As PROCESS_STRUCTURE()
             Dim list_procs As New List(Of PROCESS_STRUCTURE)
-            Dim strSQL As String = MC_BASE_SQL
-            Dim objResult As ManagementObjectCollection = getManagementCollection(strSQL, strHost, strLoginUser, strLoginPWD, "")
+            Dim objResult As ManagementObjectCollection = getManagementCollection(MC_BASE_SQL, strHost, strLoginUser, strLoginPWD, "")
             Dim instance As ManagementObject
             Dim tmpPs As PROCESS_STRUCTURE
             For Each instance In objResult

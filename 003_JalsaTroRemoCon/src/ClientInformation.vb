@@ -1,5 +1,3 @@
-Imports System.Net
-
 Public Class ClientInformation
 	Public Name As String
 	Public IsScreenSavRun As Boolean

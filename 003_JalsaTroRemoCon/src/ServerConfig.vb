@@ -23,10 +23,9 @@ Public Class ServerConfig
 	Public ReadOnly Property ScreenCaptureFullPath() As String
 		Get
 			Dim dir As String = File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath)
-			dir += (ScreenCaptureDir)
+			dir += ScreenCaptureDir
 			' The separator goes after the folder name so callers can append a file name directly.
-			dir = File.GetDirectoryWithSeparator(dir)
-			Return dir
+			Return File.GetDirectoryWithSeparator(dir)
 		End Get
 	End Property
 
@@ -35,8 +34,8 @@ Public Class ServerConfig
 			Dim dir As String = File.GetDirectoryWithSeparator(My.Application.Info.DirectoryPath)
 			' ClientListFile is taken relative to the application folder and gets no trailing
 			' separator.
-			dir += (ClientListFile)
-			Return dir.ToString()
+			dir += ClientListFile
+			Return dir
 		End Get
 	End Property
 
@@ -53,8 +52,7 @@ Public Class ServerConfig
             temp.Append(DebugLogFileName)
             ' The base path is the LOG subfolder plus "ServerLog_.txt", and the date picks the
             ' rotated name.
-            Dim str As String = File.GetRotateFileNameWithDate(temp.ToString(), debugLogDate)
-            Return str
+            Return File.GetRotateFileNameWithDate(temp.ToString(), debugLogDate)
         End Get
     End Property
 

@@ -24,9 +24,7 @@ Public Class VncViewerObj
             Dim dir As String = My.Application.Info.DirectoryPath
             dir = File.GetDirectoryWithSeparator(dir)
             dir += config.VncViewerProgram
-            Dim option1 As String = ""
-            option1 += "/listen " & config.VncViewerPort
-            System.Diagnostics.Process.Start(dir, option1)
+            System.Diagnostics.Process.Start(dir, "/listen " & config.VncViewerPort)
 		End If
 	End Sub
 

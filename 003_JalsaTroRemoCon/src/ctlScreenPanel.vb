@@ -11,7 +11,6 @@ Public Class ctlScreenPanel
     Private m_strName As String
     ''' <summary>画面キャプチャーイメージ</summary>
     Private m_imgScreen As Image
-    Private m_imgSurface As Image
     Private m_frmScreenView As frmScreenView
     ''' スクリーンセーバー起動中フラグ
     Private m_bolIsScreenSaverRunning As Boolean

@@ -36,7 +36,7 @@ Public Class frmScreens
         ' black placeholder.
         Try
             '画像ロック完全対処版
-            Using fs As New FileStream(basStartup.G_oServer.Config.ScreenCaptureFullPath & strName & ".jpg", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using fs As New FileStream(strCap, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 Using imgSrc As Image = Drawing.Image.FromStream(fs)
                     imgscr = CType(imgSrc.Clone, Image)
                 End Using
